@@ -194,7 +194,7 @@ Partial Class CFrmMain
         Me.FileCln.ContainingControl = Me
         Me.FileCln.Location = New System.Drawing.Point(128, 208)
         Me.FileCln.Name = "FileCln"
-        Me.FileCln.OcxState = CType(resources.GetObject("FileCln.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.FileCln.OcxState = CType(resources.GetObject("FileCln.OcxState"), AxBSFileClientSDK.AxBSFileClnX.State)
         Me.FileCln.Size = New System.Drawing.Size(287, 24)
         Me.FileCln.TabIndex = 26
         '

@@ -115,7 +115,7 @@ Friend Class CFrmMain
     ''' </summary>
     Private Function ExtractFileName(ByVal vStrFullPath As String) As String
         Dim intBackSlash As Long
-        intBackSlash = InStrRev(vStrFullPath, "\")
+        intBackSlash = InStrRev(vStrFullPath, System.IO.Path.DirectorySeparatorChar)
         ExtractFileName = Mid(vStrFullPath, intBackSlash + 1)
     End Function
 
@@ -126,7 +126,7 @@ Friend Class CFrmMain
     ''' </summary>
     Private Function ExtractFilePath(ByVal vStrFullPath As String) As String
         Dim intBackSlash As Long
-        intBackSlash = InStrRev(vStrFullPath, "\")
+        intBackSlash = InStrRev(vStrFullPath, System.IO.Path.DirectorySeparatorChar)
         ExtractFilePath = Mid(vStrFullPath, 1, intBackSlash)
     End Function
 
