@@ -487,23 +487,14 @@ namespace BSFileControls
             {
                 return;
             }
-            byte[] chunk = new byte[Math.Min(Channel.ChunkSize, t.Size - t.Count)];
-            int n = 0;
-            try
-            {
-                n = t.File.Read(chunk, 0, chunk.Length);
-            }
-            catch (Exception)
-            {
-            }
-            if (n <= 0)
+            byte[] chunk = Channel.ReadChunk(t.File, t.Size - t.Count);
+            if (chunk == null)
             {
                 Send(Msg.UploadCancel, t.Id, 214);
                 EndUpload(t, 214);
                 return;
             }
-            Array.Resize(ref chunk, n);
-            t.Count += n;
+            t.Count += chunk.Length;
             t.AllSent = t.Count == t.Size;
             Send(Msg.UploadData, t.Id, chunk);
         }
@@ -549,7 +540,6 @@ namespace BSFileControls
                 return;
             }
             download = null;
-            string temp = t.LocalPath + Channel.TransferSuffix;
             int code = 0;
             try
             {
@@ -563,11 +553,7 @@ namespace BSFileControls
             {
                 if (code == 0)
                 {
-                    if (File.Exists(t.LocalPath))
-                    {
-                        File.Delete(t.LocalPath);
-                    }
-                    File.Move(temp, t.LocalPath);
+                    Channel.Complete(t.LocalPath);
                 }
             }
             catch (Exception)

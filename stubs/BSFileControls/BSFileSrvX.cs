@@ -432,16 +432,8 @@ namespace BSFileControls
                 c.Channel.Send(Msg.UploadAck, c.UploadId);
                 return;
             }
-            string temp = c.UploadPath + Channel.TransferSuffix;
             int code = Act(0, 317, () => c.Upload.Close());
-            code = Act(code, 318, delegate
-            {
-                if (File.Exists(c.UploadPath))
-                {
-                    File.Delete(c.UploadPath);
-                }
-                File.Move(temp, c.UploadPath);
-            });
+            code = Act(code, 318, () => Channel.Complete(c.UploadPath));
             EndUpload(c, code, true);
         }
 
@@ -503,21 +495,12 @@ namespace BSFileControls
                 EndDownload(c, code, false);
                 return;
             }
-            byte[] chunk = new byte[Math.Min(Channel.ChunkSize, c.DownloadSize - c.Download.Position)];
-            int n = 0;
-            try
-            {
-                n = c.Download.Read(chunk, 0, chunk.Length);
-            }
-            catch (Exception)
-            {
-            }
-            if (n <= 0)
+            byte[] chunk = Channel.ReadChunk(c.Download, c.DownloadSize - c.Download.Position);
+            if (chunk == null)
             {
                 EndDownload(c, 316, true);
                 return;
             }
-            Array.Resize(ref chunk, n);
             c.Channel.Send(Msg.DownloadData, id, chunk);
         }
 
