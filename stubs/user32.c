@@ -3,7 +3,7 @@
    Declare ... Lib "user32". It writes "caption: text" on standard error and answers IDOK. */
 #include <stdio.h>
 
-long MessageBoxA(long hwnd, const char *text, const char *caption, long type)
+int MessageBoxA(void *hwnd, const char *text, const char *caption, unsigned int type)
 {
     fprintf(stderr, "%s: %s\n", caption, text);
     return 1;

@@ -31,7 +31,7 @@ Friend Class CFrmMain
         Dim dwLowDateTime As Long
         Dim dwHighDateTime As Long
     End Structure
-    Private Declare Function MessageBox Lib "user32" Alias "MessageBoxA" (ByVal hwnd As Long, ByVal lpText As String, ByVal lpCaption As String, ByVal wType As Long) As Long
+    Private Declare Function MessageBox Lib "user32" Alias "MessageBoxA" (ByVal hwnd As IntPtr, ByVal lpText As String, ByVal lpCaption As String, ByVal wType As Integer) As Integer
 
     ''' <summary>
     ''' The STA thread is required to host the ActiveX FileCln control.
@@ -149,9 +149,9 @@ Friend Class CFrmMain
     End Function
 
     ''' <summary>
-    ''' Converts a FILETIME (100-ns ticks since 1601-01-01) to a Date. The whole hours and the
-    ''' leftover seconds are added in two separate steps, and a fixed 4 hours is subtracted from
-    ''' every result. The ".." row passes zeros, so it shows the base date shifted by those 4 hours.
+    ''' Converts a FILETIME (100-ns ticks since 1601-01-01 UTC) to a local Date. The whole hours
+    ''' and the leftover seconds are added in two separate steps, and the sum is turned from UTC to
+    ''' local time. The ".." row passes zeros, so it shows the base date in local time.
     ''' </summary>
     Private Function FileTimeToDate(ByVal ft As FILETIME) As Date
         Dim Hour As Double
@@ -180,8 +180,8 @@ Friend Class CFrmMain
         Hour = CLng(udp / 3600)
         udp = udp - (Hour * 3600)
 
-        FileTimeToDate = DateAdd("h", Hour - 4.0#, "1/1/1601 0:00:00 AM")
-        FileTimeToDate = DateAdd("s", udp, FileTimeToDate)
+        FileTimeToDate = DateAdd("h", Hour, "1/1/1601 0:00:00 AM")
+        FileTimeToDate = DateAdd("s", udp, FileTimeToDate).ToLocalTime()
 
     End Function
 
@@ -263,7 +263,7 @@ Friend Class CFrmMain
             btnCancel.Enabled = False
             btnDisconnect.Enabled = True
             StatusBar.Panels(0).Text = " Connected"
-            StatusBar.Panels(1).Text = FileCln.ServerAddress & ":" & Str(FileCln.ServerPort)
+            StatusBar.Panels(2).Text = FileCln.ServerAddress & ":" & Str(FileCln.ServerPort)
             If FileCln.Signedin Then
                 StatusBar.Panels(1).Text = " User: " & GetUsername()
             Else
@@ -271,6 +271,7 @@ Friend Class CFrmMain
             End If
         Else
             StatusBar.Panels(1).Text = ""
+            StatusBar.Panels(2).Text = ""
             If FileCln.Connecting Then
                 btnConnect.Enabled = False
                 btnCancel.Enabled = True

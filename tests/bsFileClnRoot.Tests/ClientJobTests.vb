@@ -152,9 +152,9 @@ Public Class ClientJobTests
                       Assert.Equal(0, folder.ImageIndex)
                       Assert.Equal(1, item.ImageIndex)
                       Assert.Equal(" 5", item.SubItems(1).Text)
-                      ' FileTimeToDate shows the UTC time less its fixed 4 hours.
+                      ' FileTimeToDate shows the write time in local time.
                       Dim shown As Date = CDate(item.SubItems(2).Text)
-                      Dim written As Date = File.GetLastWriteTimeUtc(file1).AddHours(-4)
+                      Dim written As Date = File.GetLastWriteTime(file1)
                       Assert.InRange((shown - written).TotalSeconds, -2, 2)
                   End Using
               End Sub)

@@ -57,24 +57,25 @@ Public Class ClientRuleTests
     End Sub
 
     <Fact>
-    Public Sub FileTimeToDateCountsFrom1601LessFourHours()
+    Public Sub FileTimeToDateCountsFrom1601InLocalTime()
         RunUi(Sub()
                   Using f = ClientJobTests.OpenWindow()
+                      Dim local = Function(d As Date) DateTime.SpecifyKind(d, DateTimeKind.Utc).ToLocalTime()
                       Dim t As New bsFileClnRoot.CFrmMain.FILETIME
-                      Assert.Equal(#12/31/1600 8:00:00 PM#, CallPrivate(f, "FileTimeToDate", t))
+                      Assert.Equal(local(#1/1/1601 12:00:00 AM#), CallPrivate(f, "FileTimeToDate", t))
                       ' 5400 s: the hours round up to 2 and the seconds come out negative.
                       t.dwLowDateTime = 54000000000L And &HFFFFFFFFL
                       t.dwHighDateTime = 54000000000L >> 32
-                      Assert.Equal(#12/31/1600 9:30:00 PM#, CallPrivate(f, "FileTimeToDate", t))
+                      Assert.Equal(local(#1/1/1601 1:30:00 AM#), CallPrivate(f, "FileTimeToDate", t))
                       ' A negative low half stands for its unsigned value: -1 is 4294967295 ticks.
                       t.dwLowDateTime = -1
                       t.dwHighDateTime = 0
-                      Assert.Equal(#12/31/1600 8:07:09 PM#, CallPrivate(f, "FileTimeToDate", t))
+                      Assert.Equal(local(#1/1/1601 12:07:09 AM#), CallPrivate(f, "FileTimeToDate", t))
                       ' A real time: 2020-01-01 12:00 UTC.
                       Dim ft As Long = New Date(2020, 1, 1, 12, 0, 0, DateTimeKind.Utc).ToFileTimeUtc()
                       t.dwLowDateTime = ft And &HFFFFFFFFL
                       t.dwHighDateTime = ft >> 32
-                      Assert.Equal(#1/1/2020 8:00:00 AM#, CallPrivate(f, "FileTimeToDate", t))
+                      Assert.Equal(local(#1/1/2020 12:00:00 PM#), CallPrivate(f, "FileTimeToDate", t))
                   End Using
               End Sub)
     End Sub
