@@ -6,10 +6,18 @@ namespace bsFileServerSDK
 	internal sealed partial class IBSFileSrvXEvents_EventProvider
 	{
 		/// <summary>
-		/// Called by Dispose. Under the same lock as the add and remove methods, every sink still
-		/// in the list is unadvised and the connection point is released.
+		/// The finalizer, for a provider that is never disposed; Dispose suppresses it.
 		/// </summary>
-		public void Finalize()
+		~IBSFileSrvXEvents_EventProvider()
+		{
+			ReleaseSinks();
+		}
+
+		/// <summary>
+		/// Called by Dispose and the finalizer. Under the same lock as the add and remove methods,
+		/// every sink still in the list is unadvised and the connection point is released.
+		/// </summary>
+		void ReleaseSinks()
 		{
 			lock(this)
 			{

@@ -80,9 +80,9 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				// Read once before the loop; the break below keeps this stale bound from being
-				// used after an element is removed.
-				int count = m_aEventSinkHelpers.Count;
+				// Read once before the loop, as 0 while no handler is added and the list is null;
+				// the break below keeps this stale bound from being used after an element is removed.
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -150,7 +150,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -194,7 +194,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -236,7 +236,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -278,7 +278,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -320,7 +320,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -362,7 +362,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -404,7 +404,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -446,7 +446,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -488,7 +488,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -530,7 +530,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -572,7 +572,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -614,7 +614,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -656,7 +656,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -698,7 +698,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -740,7 +740,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -782,7 +782,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -824,7 +824,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -866,7 +866,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -908,7 +908,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -950,7 +950,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -992,7 +992,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -1034,7 +1034,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -1076,7 +1076,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -1118,7 +1118,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -1160,7 +1160,7 @@ namespace bsFileServerSDK
 		{
 			lock(this)
 			{
-				int count = m_aEventSinkHelpers.Count;
+				int count = m_aEventSinkHelpers == null ? 0 : m_aEventSinkHelpers.Count;
 				for (int index=0; index<count; index++)
 				{
 					IBSFileSrvXEvents_SinkHelper helper = (IBSFileSrvXEvents_SinkHelper)(m_aEventSinkHelpers[index]);
@@ -1195,7 +1195,7 @@ namespace bsFileServerSDK
         {
             // Runs the class's finalization logic now, and the next line suppresses the finalizer
             // so the runtime does not run that logic a second time for this object.
-            Finalize();
+            ReleaseSinks();
             GC.SuppressFinalize(this);
         }
 	}

@@ -157,6 +157,8 @@ namespace SDK.Tests
                 bsFileServerSDK.IBSFileSrvXEvents_OnNewClientEventHandler h2 = h => { lock (second) second.Add(h); };
 
                 bsFileServerSDK.IBSFileSrvXEvents_EventProvider provider = new bsFileServerSDK.IBSFileSrvXEvents_EventProvider(server);
+                // Before any add there is no list, and nothing to remove.
+                provider.remove_OnNewClient(h1);
                 provider.add_OnNewClient(h1);
                 provider.add_OnNewClient(h2);
                 connect();
