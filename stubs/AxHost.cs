@@ -1,6 +1,7 @@
 // Stand-in for the Windows ActiveX container, System.Windows.Forms.AxHost, which Mono cannot
-// host (no COM). It is compiled into 004 and 005 only, where it takes the place of the framework's
-// AxHost (warning CS0436). It holds what 004, 005 and CFrmMain.Designer.vb use of AxHost and does
+// host (no COM). It is compiled into AxBSFileClientSDK and AxbsFileServerSDK only, where it takes
+// the place of the framework's AxHost (warning CS0436). It holds what those two and
+// CFrmMain.Designer.vb use of AxHost and does
 // the container's part: it creates the control once, from the public class in an assembly of the
 // program's folder whose [Guid] is the CLSID, hands it out through a late-binding proxy the way
 // COM's IDispatch would, and advises event sinks on the control's connection points.

@@ -13,8 +13,8 @@ using Xunit;
 namespace SDK.Tests
 {
     /// <summary>
-    /// The server control's event path: 002's sink helper and event provider, 005's multicaster
-    /// and wrapper, against the server stand-in.
+    /// The server control's event path: bsFileServerSDK's sink helper and event provider,
+    /// AxbsFileServerSDK's multicaster and wrapper, against the server stand-in.
     /// </summary>
     public class ServerEventTests
     {

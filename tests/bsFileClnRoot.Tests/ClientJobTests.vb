@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Each job of the client window, through CFrmMain as the program joins it: its FileCln control
-''' (004 and the stand-ins) against a server control hosted here on a temporary folder.
+''' (AxBSFileClientSDK and the stand-ins) against a server control hosted here on a temporary folder.
 ''' </summary>
 Public Class ClientJobTests
 
