@@ -157,7 +157,7 @@ Friend Class CFrmMain
         Dim Hour As Double
         Dim lo As Double
         Dim hi As Double
-        Dim udp As Double
+        Dim secs As Double
 
         ' Rebuilds the unsigned 32-bit value from a negative one. For example, -1 becomes
         ' 2147483648 + &H7FFFFFFF = 4294967295.
@@ -173,15 +173,15 @@ Friend Class CFrmMain
             hi = ft.dwHighDateTime
         End If
 
-        udp = (lo + 4294967296.0# * hi) / 10000000
+        secs = (lo + 4294967296.0# * hi) / 10000000
         ' CLng rounds rather than truncates, so the remainder below can be negative. For example,
-        ' udp = 5400 gives 1.5, which rounds to Hour = 2 and leaves udp = -1800; the two DateAdd
+        ' secs = 5400 gives 1.5, which rounds to Hour = 2 and leaves secs = -1800; the two DateAdd
         ' calls still sum to 5400 s.
-        Hour = CLng(udp / 3600)
-        udp = udp - (Hour * 3600)
+        Hour = CLng(secs / 3600)
+        secs = secs - (Hour * 3600)
 
         FileTimeToDate = DateAdd("h", Hour, "1/1/1601 0:00:00 AM")
-        FileTimeToDate = DateAdd("s", udp, FileTimeToDate).ToLocalTime()
+        FileTimeToDate = DateAdd("s", secs, FileTimeToDate).ToLocalTime()
 
     End Function
 
@@ -249,7 +249,7 @@ Friend Class CFrmMain
 
     End Sub
 
-    Private Sub fMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub CFrmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         fConnect = New CFrmConnect
         UpdateStatus()
