@@ -29,14 +29,12 @@ namespace bsFileServerSDK
 		/// </summary>
 		void Init()
 		{
-            UCOMIConnectionPoint tmp;
             // The interface id of the native event interface, given as raw bytes. It has to match
             // the id the component exposes, or FindConnectionPoint finds no channel.
             Guid g = new Guid(new byte[] { 0x60, 0xee, 0x21, 0x64, 0x9e, 0x90, 0x20, 0x4a, 0x8e, 0x9d, 0xe3, 0x24, 0xe2, 0x28, 0x3a, 0xc9 });
-            m_ConnectionPointContainer.FindConnectionPoint(ref g, out tmp);
             // The rest of the class assumes this field is non-null exactly while the helper list
             // holds at least one advised sink.
-            m_ConnectionPoint = (UCOMIConnectionPoint)tmp;
+            m_ConnectionPointContainer.FindConnectionPoint(ref g, out m_ConnectionPoint);
 			// A new list is made on every Init, because the last remove sets the old one to null.
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
