@@ -33,7 +33,6 @@ Public Class ClientJobTests
 
     Friend Shared Sub WaitListed(ByVal f As bsFileClnRoot.CFrmMain)
         WaitFor(Function() f.StatusBar.Panels(1).Text = " User: Guest" AndAlso Not Member(f, "NowList"), "the listing")
-        Console.Error.WriteLine("STATE " & f.StatusBar.Panels(0).Text & "/" & f.StatusBar.Panels(1).Text & "/" & CStr(Member(f, "NowList")))
     End Sub
 
     Friend Shared Function Names(ByVal f As bsFileClnRoot.CFrmMain) As String
