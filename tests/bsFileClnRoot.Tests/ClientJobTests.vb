@@ -263,6 +263,9 @@ Public Class ClientJobTests
                   Using server As New ServerFixture(), f = ConnectedWindow(server)
                       Dim small As String = Path.Combine(local, "up.txt")
                       File.WriteAllText(small, "uploaded bytes")
+                      ' Mono's dialog otherwise opens in the folder it last showed, kept in
+                      ' ~/.mono/mwf_config; where that folder is gone, its button refuses the path.
+                      f.OpenDlg.InitialDirectory = local
                       Using AnswerFileDialog("Open", small)
                           f.btnUpload.PerformClick()
                       End Using
@@ -297,6 +300,7 @@ Public Class ClientJobTests
                       File.WriteAllBytes(Path.Combine(server.Root, "large.bin"), New Byte(64 * 1024 * 1024 - 1) {})
                       Using f = ConnectedWindow(server)
                           SelectItem(f, "a.bin")
+                          f.SaveDlg.InitialDirectory = local
                           Using AnswerFileDialog("Save As", Path.Combine(local, "a.bin"))
                               f.btnDownload.PerformClick()
                           End Using
